@@ -71,6 +71,9 @@ Public Class WindowTests
         Assert.Equal("AlfaOne Fuel Station", Form.LabelAlfaOne.Text)
         Assert.Equal("AlfaOneFuel.msi", Form.LabelAlfaOneDownload.Text)
         Assert.True(Form.ButtonFuel.Checked And Not Form.ButtonApp.Checked)
+        SetValue(Uninstall & "{10000000-0000-0000-0000-000000000005}", "DisplayName", "AlfaOne Fuel Station")
+        Form.ButtonFuel.RaiseClick()
+        Assert.True(Form.ButtonAlfaOneUninstall.Visible)
     End Sub
 
     <Fact>

@@ -84,7 +84,7 @@ Namespace DevComponents.DotNetBar
     Public Class SuperTooltip
         Inherits Component
 
-        Private ReadOnly Tip As New ToolTip()
+        Private ReadOnly Tip As New ToolTip() With {.ShowAlways = True}
 
         Public Property DefaultFont As Font
         Public Property DefaultTooltipSettings As SuperTooltipInfo

@@ -42,7 +42,6 @@ Public Class DownloadTests
 
         Click(Form.LabelAlfaOneDownload)
         PumpUntil(Function() box.Caption IsNot Nothing)
-        Application.DoEvents()
 
         Assert.Equal("Downloading error", box.Caption)
         Assert.False(File.Exists(Path.Combine(InstallerFolder, "AlfaOneApp.msi")))

@@ -41,8 +41,7 @@ Public Module DownloadServer
                 Dim target As String = reader.ReadLine().Split(" "c)(1)
                 Do Until String.IsNullOrEmpty(reader.ReadLine())
                 Loop
-                Dim urlPath As String = If(target.StartsWith("/"), target, New Uri(target).AbsolutePath)
-                Dim file As String = Path.Combine(folder, Uri.UnescapeDataString(urlPath).TrimStart("/"c))
+                Dim file As String = Path.Combine(folder, Uri.UnescapeDataString(New Uri(target).AbsolutePath).TrimStart("/"c))
                 If Not IO.File.Exists(file) Then
                     WriteHeader(stream, "404 Not Found", 0)
                     Return

@@ -358,6 +358,8 @@ Class AppControl
                         If Out Then Exit For
                     Next
                 End If
+                ' The fallback key was opened outside the Using, so it is closed here.
+                If rk1 IsNot rk Then rk1?.Dispose()
 
             End Using
 

@@ -129,6 +129,8 @@ Public Class InstallerForm
 
     Private Sub ButtonAppVariant_Click(sender As Object, e As EventArgs) Handles ButtonSignode.Click, ButtonDesign.Click, ButtonFuel.Click, ButtonHousing.Click, ButtonInnovation.Click, ButtonServer.Click, ButtonApp.Click, ButtonAppServer.Click, ButtonBAPL.Click, ButtonCourier.Click
 
+        ' An edition can be picked before the first timer tick has built AppPackage.
+        If AppPackage Is Nothing Then Exit Sub
         Dim SubItem As DevComponents.DotNetBar.ButtonItem = sender
         ButtonAppVariant.Text = SubItem.Text
         LabelAlfaOne.Text = String.Format("AlfaOne {0}", SubItem.Text)
@@ -169,7 +171,15 @@ Public Class InstallerForm
             Setup.StartInfo.Arguments = " /x " & WorkingApp.AppGuid
             ' The runas verb asks for elevation, which msiexec needs to remove a product.
             Setup.StartInfo.Verb = "runas"
-            Dim isStarted As Boolean = Setup.Start()
+            Dim isStarted As Boolean
+            ' Start throws when the elevation prompt is declined or msiexec can't be started.
+            Try
+                isStarted = Setup.Start()
+            Catch ex As ComponentModel.Win32Exception
+                MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Cursor = Cursors.Default
+                Exit Sub
+            End Try
             ' Blocks the UI thread until msiexec exits.
             Setup.WaitForExit()
 

@@ -52,4 +52,23 @@ Public Class InstallerTests
         Assert.Equal("AlfaOneApp.msi", Form.LabelAlfaOneDownload.Text)
         Assert.False(Form.LabelAlfaOneTick.Visible Or Form.ButtonAlfaOneUninstall.Visible)
     End Sub
+
+    <Fact>
+    Public Sub UninstallThatCannotStartShowsTheErrorAndLeavesTheRow()
+        SetValue(Uninstall & "{10000000-0000-0000-0000-000000000004}", "DisplayName", "AlfaOne Application")
+        Form = Open()
+        Dim box As New MessageBoxAnswer(DialogResult.OK)
+        ' msiexec can't be started, as when the elevation prompt is declined.
+        Dim searchPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", "")
+        Try
+            Form.ButtonAlfaOneUninstall.PerformClick()
+        Finally
+            Environment.SetEnvironmentVariable("PATH", searchPath)
+        End Try
+
+        Assert.Equal("Error", box.Caption)
+        Assert.Equal(Cursors.Default, Form.Cursor)
+        Assert.True(Form.ButtonAlfaOneUninstall.Visible)
+    End Sub
 End Class

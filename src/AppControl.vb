@@ -45,7 +45,7 @@ Class AppControl
 
 
     Friend Sub SetApplicationInstallStatus()
-        Const BaseUrl As String = "http://software-downloads.example/Ixnemex.Net/DotNet/"
+        Const BaseUrl As String = "https://software-downloads.example/Ixnemex.Net/DotNet/"
 
         Select Case Me.AppIdx
             Case Share.AppIndex.DotNet

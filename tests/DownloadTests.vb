@@ -8,7 +8,8 @@ Public Class DownloadTests
     Private ReadOnly Server As TcpListener
     Private Form As InstallerForm
 
-    ''' <summary>The download server stand-in serves a folder, reached as a proxy as in stubs/run.</summary>
+    ''' <summary>The download server stand-in serves a folder, reached as a proxy as in stubs/run. It
+    ''' speaks https only, so a package fetched over plain http fails.</summary>
     Public Sub New()
         Reset()
         Directory.CreateDirectory(Path.Combine(Served, "Ixnemex.Net", "DotNet", "Installers"))

@@ -49,7 +49,7 @@ Class AppControl
 
         Select Case Me.AppIdx
             Case Share.AppIndex.DotNet
-                IsAppInstalled = IsDotNetVersion46()
+                IsAppInstalled = IsDotNetVersion48()
                 FileName = "NDP48-X86-X64-ENU.exe"
                 DownloadLink = $"{BaseUrl}Installers/{FileName}"
             Case Share.AppIndex.SqlServer
@@ -106,12 +106,12 @@ Class AppControl
         wc = New WebClient() With {.Credentials = New NetworkCredential("<DOWNLOAD_USER>", "<DOWNLOAD_PASSWORD>")}
         AddHandler wc.DownloadProgressChanged, AddressOf DownloadProgressChanged
         AddHandler wc.DownloadFileCompleted, AddressOf DownloadFileCompleted
-        AddHandler DownloadCtrl.Click, AddressOf SrartStopDownload
+        AddHandler DownloadCtrl.Click, AddressOf StartStopDownload
     End Sub
 
     Private Sub DownloadProgressChanged(ByVal sender As Object, ByVal e As DownloadProgressChangedEventArgs)
         DownloadCtrl.Text = GetFormattedSize(e.BytesReceived) + "/" + GetFormattedSize(e.TotalBytesToReceive)
-        ProgressCtrl.Value = CInt(Math.Round(CDbl(e.BytesReceived * 100) / CDbl(e.TotalBytesToReceive), 2))
+        ProgressCtrl.Value = CInt(Math.Round(e.BytesReceived * 100 / e.TotalBytesToReceive, 2))
     End Sub
 
     Private Sub DownloadFileCompleted(ByVal sender As Object, ByVal e As AsyncCompletedEventArgs)
@@ -140,27 +140,27 @@ Class AppControl
     End Sub
 
     Private Shared Function GetFormattedSize(ByVal TotalBytes As Long) As String
-        Dim BytesAsDoule As Decimal
-        Dim msg As String = "B"
+        Dim SizeInUnit As Decimal
+        Dim Unit As String = "B"
         If (TotalBytes < 1024) Then
-            BytesAsDoule = TotalBytes
+            SizeInUnit = TotalBytes
         ElseIf TotalBytes >= 1024 AndAlso TotalBytes < 1048576 Then
-            BytesAsDoule = CDec(Math.Round(TotalBytes / 1024, 2))
-            msg = "KB"
+            SizeInUnit = Math.Round(TotalBytes / 1024, 2)
+            Unit = "KB"
         ElseIf TotalBytes >= 1048576 AndAlso TotalBytes < 1073741824 Then
-            BytesAsDoule = CDec(Math.Round(TotalBytes / 1048576, 2))
-            msg = "MB"
+            SizeInUnit = Math.Round(TotalBytes / 1048576, 2)
+            Unit = "MB"
         ElseIf TotalBytes >= 1073741824 AndAlso TotalBytes < 1099511627776 Then
-            BytesAsDoule = CDec(Math.Round(TotalBytes / 1073741824, 2))
-            msg = "GB"
+            SizeInUnit = Math.Round(TotalBytes / 1073741824, 2)
+            Unit = "GB"
         ElseIf TotalBytes >= 1099511627776 Then
-            BytesAsDoule = CDec(Math.Round(TotalBytes / 1099511627776, 2))
-            msg = "TB"
+            SizeInUnit = Math.Round(TotalBytes / 1099511627776, 2)
+            Unit = "TB"
         End If
-        Return BytesAsDoule.ToString("0.00") + " " + msg
+        Return SizeInUnit.ToString("0.00") + " " + Unit
     End Function
 
-    Private Sub SrartStopDownload(sender As Object, e As EventArgs)
+    Private Sub StartStopDownload(sender As Object, e As EventArgs)
 
         If DownloadCtrl.Cursor = Cursors.Default Then Exit Sub
 
@@ -185,14 +185,14 @@ Class AppControl
 
             My.Forms.InstallerForm.Cursor = Cursors.AppStarting
 
-            Dim AppVersion As String = ReadMsiVersion(FilePath)
+            Dim MsiVersion As String = ReadMsiVersion(FilePath)
 
             Using currentProcess = New Process()
                 currentProcess.StartInfo.FileName = FileName
                 currentProcess.StartInfo.WorkingDirectory = Share.InstallerPath
                 currentProcess.StartInfo.WindowStyle = ProcessWindowStyle.Normal
 
-                Dim Out = currentProcess.Start()
+                currentProcess.Start()
                 currentProcess.WaitForExit()
 
                 If currentProcess.ExitCode > 0 Then
@@ -243,7 +243,7 @@ Class AppControl
         End Try
     End Function
 
-    Private Function IsDotNetVersion46() As Boolean
+    Private Function IsDotNetVersion48() As Boolean
         Dim Out As Boolean = False
 
         Const RegSubKey As String = "SOFTWARE\Microsoft\NET Framework Setup\NDP\v4\Full\"
@@ -305,26 +305,26 @@ Class AppControl
         Const RegSubKey32 As String = "SOFTWARE\Wow6432Node\Microsoft\Microsoft SQL Server\Instance Names\SQL"
 
         Try
-            Using rk = Registry.LocalMachine.OpenSubKey(RegSubKey, False)
+            Using NativeKey = Registry.LocalMachine.OpenSubKey(RegSubKey, False)
 
-                Dim rk1 As RegistryKey = rk
+                Dim InstancesKey As RegistryKey = NativeKey
 
                 Try
-                    Dim rvs() As String = rk1.GetValueNames()
+                    InstancesKey.GetValueNames()
                 Catch
-                    rk1 = Registry.LocalMachine.OpenSubKey(RegSubKey32, False)
+                    InstancesKey = Registry.LocalMachine.OpenSubKey(RegSubKey32, False)
                 End Try
 
-                If Not rk1 Is Nothing Then
+                If Not InstancesKey Is Nothing Then
 
-                    For Each valueName As String In rk1.GetValueNames()
+                    For Each valueName As String In InstancesKey.GetValueNames()
 
                         If Not String.IsNullOrEmpty(valueName) Then
-                            Dim vn = CStr(rk1.GetValue(valueName))
+                            Dim InstanceId = CStr(InstancesKey.GetValue(valueName))
 
-                            Dim key = Strings.Left(vn, 7)
+                            Dim VersionPrefix = Strings.Left(InstanceId, 7)
 
-                            Select Case CInt(key.Replace("MSSQL", ""))
+                            Select Case CInt(VersionPrefix.Replace("MSSQL", ""))
                                 Case 15
                                     Out = True
                                     AppVersion = "2019"
@@ -359,7 +359,7 @@ Class AppControl
                     Next
                 End If
                 ' The fallback key was opened outside the Using, so it is closed here.
-                If rk1 IsNot rk Then rk1?.Dispose()
+                If InstancesKey IsNot NativeKey Then InstancesKey?.Dispose()
 
             End Using
 
@@ -370,7 +370,7 @@ Class AppControl
         Return Out
     End Function
 
-    Private Function IsApplicationInstalled(ByVal AppName As String) As String
+    Private Function IsApplicationInstalled(ByVal AppName As String) As Boolean
         Dim Out As Boolean = SearchInstalledApplications("SOFTWARE\Microsoft\Windows\CurrentVersion\Uninstall", AppName)
 
         If Not Out Then Out = SearchInstalledApplications("SOFTWARE\Wow6432Node\Microsoft\Windows\CurrentVersion\Uninstall", AppName)
@@ -378,23 +378,23 @@ Class AppControl
         Return Out
     End Function
 
-    Private Function SearchInstalledApplications(ByVal RegKey As String, ByVal AppName As String) As String
+    Private Function SearchInstalledApplications(ByVal RegKey As String, ByVal AppName As String) As Boolean
         Dim Out As Boolean = False
 
         Try
-            Using RegHve = Registry.LocalMachine.OpenSubKey(RegKey)
-                Dim RegSkn As String() = RegHve.GetSubKeyNames()
+            Using UninstallKey = Registry.LocalMachine.OpenSubKey(RegKey)
+                Dim SubKeyNames As String() = UninstallKey.GetSubKeyNames()
 
-                For Each SknItm As String In RegSkn
+                For Each SubKeyName As String In SubKeyNames
 
-                    Using RegItm = RegHve.OpenSubKey(SknItm)
-                        Dim RegVal As String = RegItm.GetValue("DisplayName")
+                    Using ProductKey = UninstallKey.OpenSubKey(SubKeyName)
+                        Dim DisplayName As String = ProductKey.GetValue("DisplayName")
 
-                        If Not String.IsNullOrEmpty(RegVal) AndAlso RegVal.Contains(AppName) Then
-                            Dim match As Match = Regex.Match(RegItm.Name, "[{(]?[0-9A-F]{8}[-]?([0-9A-F]{4}[-]?){3}[0-9A-F]{12}[)}]?")
+                        If Not String.IsNullOrEmpty(DisplayName) AndAlso DisplayName.Contains(AppName) Then
+                            Dim match As Match = Regex.Match(ProductKey.Name, "[{(]?[0-9A-F]{8}[-]?([0-9A-F]{4}[-]?){3}[0-9A-F]{12}[)}]?")
                             If (match.Success) Then
                                 AppGuid = match.Value
-                                AppVersion = RegItm.GetValue("DisplayVersion")
+                                AppVersion = ProductKey.GetValue("DisplayVersion")
                                 Out = True
                                 Exit For
                             End If

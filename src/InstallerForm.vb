@@ -8,10 +8,8 @@ Public Class InstallerForm
         Me.Text = Me.Text & String.Format(" ({0})", Application.ProductVersion)
         Me.Icon = Icon.FromHandle(My.Resources.VM_Ware_32.GetHicon)
         LabelCrystalReport.Image = My.Resources.crw32_1.ToBitmap()
-        ' The uninstall handler looks up AppPackage by this Tag, so the AppIndex value must equal
-        ' the row's dictionary key (3).
+        ' The uninstall handler looks up AppPackage by this Tag.
         ButtonCrystalUninstall.Tag = Share.AppIndex.CrystalRuntime
-        ' Must equal the AppPackage key of the edition row (4).
         ButtonAlfaOneUninstall.Tag = Share.AppIndex.AlfaOne
 
     End Sub
@@ -49,10 +47,10 @@ Public Class InstallerForm
         ProgressAlfaOne.Left = LabelAlfaOneTick.Left
 
         AppPackage = New Dictionary(Of Integer, AppControl) From {
-            {1, New AppControl(Share.AppIndex.DotNet, LabelDotNetTick, LabelDotNetDownload, ProgressDotNet, Nothing)},
-            {2, New AppControl(Share.AppIndex.SqlServer, LabelSqlServerTick, LabelSqlServerDownload, ProgressSqlServer, Nothing)},
-            {3, New AppControl(Share.AppIndex.CrystalRuntime, LabelCrystalTick, LabelCrystalDownload, ProgressCrystal, ButtonCrystalUninstall)},
-            {4, New AppControl(Share.AppIndex.AlfaOne, LabelAlfaOneTick, LabelAlfaOneDownload, ProgressAlfaOne, ButtonAlfaOneUninstall)}
+            {Share.AppIndex.DotNet, New AppControl(Share.AppIndex.DotNet, LabelDotNetTick, LabelDotNetDownload, ProgressDotNet, Nothing)},
+            {Share.AppIndex.SqlServer, New AppControl(Share.AppIndex.SqlServer, LabelSqlServerTick, LabelSqlServerDownload, ProgressSqlServer, Nothing)},
+            {Share.AppIndex.CrystalRuntime, New AppControl(Share.AppIndex.CrystalRuntime, LabelCrystalTick, LabelCrystalDownload, ProgressCrystal, ButtonCrystalUninstall)},
+            {Share.AppIndex.AlfaOne, New AppControl(Share.AppIndex.AlfaOne, LabelAlfaOneTick, LabelAlfaOneDownload, ProgressAlfaOne, ButtonAlfaOneUninstall)}
         }
 
         ' Selects the default "Application" edition, which sets the shared file name and checks
@@ -63,7 +61,7 @@ Public Class InstallerForm
 
     Private Sub AlfaOneApplicationUpdatedVersion()
 
-        Dim AlfaOneApp As AppControl = AppPackage(4)
+        Dim AlfaOneApp As AppControl = AppPackage(Share.AppIndex.AlfaOne)
         ' GetVersionInfo needs the installer file to exist, so it only runs once the file is
         ' downloaded.
         If AlfaOneApp.Status <> Share.DownloadStatus.Downloaded Then
@@ -81,10 +79,8 @@ Public Class InstallerForm
         ' Refresh can be clicked before the first timer tick has built AppPackage.
         If AppPackage Is Nothing Then Exit Sub
 
-        Dim WorkingApp As AppControl = AppPackage(4)
-
         ' Row 1 (.NET) is not checked again on refresh.
-        For idx As Integer = 2 To 4
+        For idx As Integer = Share.AppIndex.SqlServer To Share.AppIndex.AlfaOne
             AppPackage(idx).SetApplicationInstallStatus()
         Next
 
@@ -95,17 +91,17 @@ Public Class InstallerForm
         If Not Me.Visible Then Exit Sub
         Dim dirInfo As New DirectoryInfo(Share.InstallerPath)
         Dim directoryFiles As Array = dirInfo.GetFiles
-        For Each FileName As FileInfo In directoryFiles
+        For Each SetupFile As FileInfo In directoryFiles
             ' The match is case-sensitive, so other files in the folder are kept.
-            If Not FileName.Name.Contains("AlfaOne") Then
+            If Not SetupFile.Name.Contains("AlfaOne") Then
                 Continue For 'Skip
             End If
             ' The Try is per file, so a locked file is skipped and the loop goes on.
             Try
 
                 ' Only files more than 8 hours old, by last write time, are deleted.
-                If DateAndTime.DateDiff(DateInterval.Hour, FileName.LastWriteTime, Now) > 8 Then
-                    File.Delete(FileName.FullName)
+                If DateAndTime.DateDiff(DateInterval.Hour, SetupFile.LastWriteTime, Now) > 8 Then
+                    File.Delete(SetupFile.FullName)
                 End If
 
             Catch ex As Exception
@@ -115,7 +111,7 @@ Public Class InstallerForm
 
     End Sub
 
-    Private Sub ButtonSql2017Online_Click(sender As Object, e As EventArgs) Handles ButtonSql2019Online.Click, ButtonSql2017Online.Click
+    Private Sub ButtonSqlOnline_Click(sender As Object, e As EventArgs) Handles ButtonSql2019Online.Click, ButtonSql2017Online.Click
 
         Select Case sender.Name
             Case ButtonSql2017Online.Name
@@ -138,7 +134,7 @@ Public Class InstallerForm
         ' Gives the edition file name from the item name, e.g. "ButtonFuel" becomes "Fuel". These
         ' are shared members, so every AppControl sees the new edition.
         AppControl.AppFileName = SubItem.Name.Replace("Button", "").Trim()
-        AppPackage(4).SetApplicationInstallStatus()
+        AppPackage(Share.AppIndex.AlfaOne).SetApplicationInstallStatus()
 
     End Sub
 
@@ -160,7 +156,7 @@ Public Class InstallerForm
 
     End Sub
 
-    Private Sub ButtonAlfaOneUninstall_Click(sender As Object, e As EventArgs) Handles ButtonAlfaOneUninstall.Click, ButtonCrystalUninstall.Click
+    Private Sub ButtonUninstall_Click(sender As Object, e As EventArgs) Handles ButtonAlfaOneUninstall.Click, ButtonCrystalUninstall.Click
 
         Cursor = Cursors.AppStarting
 
@@ -171,10 +167,9 @@ Public Class InstallerForm
             Setup.StartInfo.Arguments = " /x " & WorkingApp.AppGuid
             ' The runas verb asks for elevation, which msiexec needs to remove a product.
             Setup.StartInfo.Verb = "runas"
-            Dim isStarted As Boolean
             ' Start throws when the elevation prompt is declined or msiexec can't be started.
             Try
-                isStarted = Setup.Start()
+                Setup.Start()
             Catch ex As ComponentModel.Win32Exception
                 MessageBox.Show(Me, ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Cursor = Cursors.Default
